@@ -112,4 +112,29 @@ Partial Public Class MainPage
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
     Friend WithEvents hlkContactMe As Global.System.Windows.Controls.HyperlinkButton
+    Private _contentLoaded As Boolean
+
+    '''<summary>
+    '''InitializeComponent
+    '''</summary>
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Public Sub InitializeComponent()
+        If _contentLoaded Then
+            Return
+        End If
+        _contentLoaded = true
+        Global.System.Windows.Application.LoadComponent(Me, New Global.System.Uri("/SLYahooDuplex;component/MainPage.xaml", Global.System.UriKind.Relative))
+        Me.LayoutRoot = CType(Me.FindName("LayoutRoot"),Global.System.Windows.Controls.Grid)
+        Me.userAvatar = CType(Me.FindName("userAvatar"),Global.SLYahooDuplex.UserImage)
+        Me.tvBuddyList = CType(Me.FindName("tvBuddyList"),yTreeView)
+        Me.tbIMWindowContainer = CType(Me.FindName("tbIMWindowContainer"),Global.System.Windows.Controls.TabControl)
+        Me.pnlAppCover = CType(Me.FindName("pnlAppCover"),Global.System.Windows.Controls.Border)
+        Me.ucLogin = CType(Me.FindName("ucLogin"),Global.SLYahooDuplex.Login)
+        Me.ucEmailPopup = CType(Me.FindName("ucEmailPopup"),Global.SLYahooDuplex.EmailPopup)
+        Me.btnLogout = CType(Me.FindName("btnLogout"),Global.System.Windows.Controls.Button)
+        Me.pnlFooter = CType(Me.FindName("pnlFooter"),Global.System.Windows.Controls.Grid)
+        Me.hlkReportBug = CType(Me.FindName("hlkReportBug"),Global.System.Windows.Controls.HyperlinkButton)
+        Me.hlkAboutMe = CType(Me.FindName("hlkAboutMe"),Global.System.Windows.Controls.HyperlinkButton)
+        Me.hlkContactMe = CType(Me.FindName("hlkContactMe"),Global.System.Windows.Controls.HyperlinkButton)
+    End Sub
 End Class
