@@ -320,6 +320,12 @@ Partial Public Class MainPage
     End Sub
 
     Private Sub ExpandbuddyListTreeView()
+        For i As Integer = 0 To tvBuddyList.Items.Count - 1
+            Dim otvi As TreeViewItem = CType(tvBuddyList.ItemContainerGenerator.ContainerFromIndex(i), TreeViewItem)
+            If otvi IsNot Nothing Then
+                ExpandAllTreeViewItems(otvi)
+            End If
+        Next
     End Sub
 
     Private Sub ShowHideLoginEmailPopup(IsLoginVisible As Boolean)
