@@ -309,23 +309,22 @@ Partial Public Class MainPage
             ' After expanding, the call re-enters and takes the Else branch to walk the children.
             ExpandAllTreeViewItems(currentTreeViewItem)
         Else
-            For i As Integer = 0 To currentTreeViewItem.Items.Count - 1
-                Dim otvi As TreeViewItem = CType(currentTreeViewItem.ItemContainerGenerator.ContainerFromIndex(i), TreeViewItem)
-                ' Containers that are not generated yet come back as Nothing and are skipped.
-                If otvi IsNot Nothing Then
-                    ExpandAllTreeViewItems(otvi)
-                End If
-            Next
+            ExpandChildTreeViewItems(currentTreeViewItem)
         End If
     End Sub
 
-    Private Sub ExpandbuddyListTreeView()
-        For i As Integer = 0 To tvBuddyList.Items.Count - 1
-            Dim otvi As TreeViewItem = CType(tvBuddyList.ItemContainerGenerator.ContainerFromIndex(i), TreeViewItem)
+    Private Sub ExpandChildTreeViewItems(parent As ItemsControl)
+        For i As Integer = 0 To parent.Items.Count - 1
+            Dim otvi As TreeViewItem = CType(parent.ItemContainerGenerator.ContainerFromIndex(i), TreeViewItem)
+            ' Containers that are not generated yet come back as Nothing and are skipped.
             If otvi IsNot Nothing Then
                 ExpandAllTreeViewItems(otvi)
             End If
         Next
+    End Sub
+
+    Private Sub ExpandbuddyListTreeView()
+        ExpandChildTreeViewItems(tvBuddyList)
     End Sub
 
     Private Sub ShowHideLoginEmailPopup(IsLoginVisible As Boolean)
