@@ -118,11 +118,6 @@ Partial Public Class ChatWindow
                 retValue = retValue.Replace("" & Chr(27) & "[" & _match.Groups("color").ToString & "m", "")
             Next
         End If
-        ' Text before the first "<" is dropped when "<" is not at index 0: "ab<i>" gives "<i>".
-        If retValue.IndexOf("<") > 0 Then
-            retValue = retValue.Substring(retValue.IndexOf("<"))
-        End If
-
         Return retValue
     End Function
 #End Region

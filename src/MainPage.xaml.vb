@@ -70,7 +70,7 @@ Partial Public Class MainPage
 
         'Do Timer for Expanding BuddyList
         _TreeViewExpander.Duration = New Duration(New TimeSpan(0, 0, 3))
-        ' Completed fires 3 seconds after the first non-empty buddy list and reveals the tree.
+        ' Completed fires 3 seconds after the first buddy list and reveals the tree.
         AddHandler _TreeViewExpander.Completed, AddressOf TreeViewExpander
 
         'Initialize a Boolean Variable for Double Click identification
@@ -135,7 +135,7 @@ Partial Public Class MainPage
         If IsLoggedIn = False Then
             pnlAppCover.Visibility = Windows.Visibility.Collapsed
             tvBuddyList.Visibility = Windows.Visibility.Visible
-            ' IsLoggedIn becomes True only here, after a non-empty buddy list plus the 3-second
+            ' IsLoggedIn becomes True only here, after a buddy list plus the 3-second
             ' delay. Until then, DoLogout sends no logout to the service.
             IsLoggedIn = True
         End If
@@ -200,11 +200,12 @@ Partial Public Class MainPage
 
     Private Sub BuddyListUpdated(sender As Object, e As YahooService.BuddyListUpdateReceivedEventArgs)
         If e.Error Is Nothing Then
-            ' An empty list is ignored, so the tree stays hidden and IsLoggedIn stays False.
-            If e.BuddyList.Count > 0 Then
+            ' An empty list is shown too, so a user with no buddies still gets past the login cover.
+            If e.BuddyList IsNot Nothing Then
                 userAvatar.Source = (UserInfo.UserId)
                 _TreeViewExpander.Begin()
-                tvBuddyList.ItemsSource = (New clsCommon).ConvertFlatBuddyListToHierarchical(e.BuddyList.ToList)
+                BuddyList = (New clsCommon).ConvertFlatBuddyListToHierarchical(e.BuddyList.ToList)
+                tvBuddyList.ItemsSource = BuddyList
             End If
         Else
             MessageBox.Show("Error:" & e.Error.Message)
