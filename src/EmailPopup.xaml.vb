@@ -84,7 +84,6 @@ Partial Public Class EmailPopup
         pnlMessage.Visibility = Windows.Visibility.Collapsed
     End Sub
     Private Sub btnSubmit_Click(ByVal sender As Object, ByVal e As RoutedEventArgs)
-        Dim sMessage As String = ""
         ' A field counts as unfilled only while it still holds its hint. These strings must match
         ' the metadata defaults and the focus handlers exactly.
         If Subject = "Subject...." Or UserName = "Your Name...." Or UserEmail = "Your Email Address...." Or MessageBody = "Message...." Then
@@ -100,8 +99,7 @@ Partial Public Class EmailPopup
             pnlMessage.Visibility = Windows.Visibility.Visible
         End If
     End Sub
-    Private Sub btnCancel_Click(ByVal isender As Object, ByVal e As RoutedEventArgs)
-        Dim sender As FrameworkElement = CType(isender, FrameworkElement)
+    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As RoutedEventArgs)
         pnlMessage.Visibility = Windows.Visibility.Collapsed
         ' While the error note is showing, cancel or close only hides the note and restores the
         ' signature line. ClosePopup is raised only on a later click.
