@@ -82,10 +82,6 @@ Partial Public Class MainPage
     End Sub
 
     Private Sub MainPage_Loaded(sender As Object, e As RoutedEventArgs) Handles Me.Loaded
-        Dim BuddyListBinding As New System.Windows.Data.Binding()
-        BuddyListBinding.Source = BuddyList
-        BuddyListBinding.Mode = System.Windows.Data.BindingMode.OneWay
-
         AddHandler ucLogin.DoLogin, AddressOf DoLogin
         AddHandler btnLogout.Click, AddressOf btnLogout_Click
         AddHandler tvBuddyList.MouseLeftButtonUp, AddressOf tvBuddyList_MouseLeftButtonUp
