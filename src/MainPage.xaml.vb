@@ -106,10 +106,10 @@ Partial Public Class MainPage
             'Check if the tvBuddyList is having a valid selected itme
             If tvBuddyList.SelectedItem IsNot Nothing AndAlso TypeOf (tvBuddyList.SelectedItem) Is clsBuddies Then
                 Dim objBuddy = CType(tvBuddyList.SelectedItem, clsBuddies)
-                Dim tmpMessaage As New YahooService.uMessage
-                tmpMessaage.strFrom = objBuddy.Username
-                tmpMessaage.strMessage = ""
-                ProcessNewChatMessage(tmpMessaage)
+                Dim tmpMessage As New YahooService.uMessage
+                tmpMessage.strFrom = objBuddy.Username
+                tmpMessage.strMessage = ""
+                ProcessNewChatMessage(tmpMessage)
             End If
         Else
             _IsDoubleClickValid = True
@@ -126,7 +126,7 @@ Partial Public Class MainPage
     End Sub
 
     Private Sub TreeViewExpander(sender As Object, e As System.EventArgs)
-        ExpandbuddyListTreeView()
+        ExpandBuddyListTreeView()
         'Make User Avatar Visible
         If IsLoggedIn = False Then
             pnlAppCover.Visibility = Windows.Visibility.Collapsed
@@ -198,7 +198,7 @@ Partial Public Class MainPage
         If e.Error Is Nothing Then
             ' An empty list is shown too, so a user with no buddies still gets past the login cover.
             If e.BuddyList IsNot Nothing Then
-                userAvatar.Source = (UserInfo.UserId)
+                userAvatar.Source = UserInfo.UserId
                 _TreeViewExpander.Begin()
                 BuddyList = (New clsCommon).ConvertFlatBuddyListToHierarchical(e.BuddyList.ToList)
                 tvBuddyList.ItemsSource = BuddyList
@@ -320,7 +320,7 @@ Partial Public Class MainPage
         Next
     End Sub
 
-    Private Sub ExpandbuddyListTreeView()
+    Private Sub ExpandBuddyListTreeView()
         ExpandChildTreeViewItems(tvBuddyList)
     End Sub
 
