@@ -111,10 +111,10 @@ Partial Public Class ChatWindow
             retValue = retValue.Replace("size=""32""", "size=""7""")
         End If
 
-        Dim ColorCodesCodesStart As New Regex("\x1B\[(?<color>.*?)m")
+        Dim ColorCodes As New Regex("\x1B\[(?<color>.*?)m")
         ' Colour codes (ESC[...m) are removed only when the text contains "#".
         If retValue.Contains("#") Then
-            For Each _match As Match In ColorCodesCodesStart.Matches(retValue)
+            For Each _match As Match In ColorCodes.Matches(retValue)
                 retValue = retValue.Replace("" & Chr(27) & "[" & _match.Groups("color").ToString & "m", "")
             Next
         End If
